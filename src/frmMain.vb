@@ -38,7 +38,7 @@ Public Class frmMain
     Public Const IDM_ABOUT As Int32 = 1010
     Public Const strAppName As String = "DVD Video Region情報"
     Public Declare Function GetSystemMenu Lib "user32" (ByVal hwnd As System.IntPtr, ByVal bRevert As Int32) As System.IntPtr
-    Public Declare Function AppendMenu Lib "user32" Alias "AppendMenuA" (ByVal hMenu As IntPtr, ByVal wFlags As Int32, ByVal wIDNewItem As Int32, ByVal lpNewItem As String) As Int32
+    Public Declare Function AppendMenu Lib "user32" Alias "AppendMenuA" (ByVal hMenu As IntPtr, ByVal wFlags As Int32, ByVal wIDNewItem As Int32, <MarshalAs(UnmanagedType.LPStr)> ByVal lpNewItem As String) As Int32
 
     <STAThread()> _
     Public Shared Sub Main()
