@@ -36,9 +36,10 @@ Public Class frmMainTests
         Return captions
     End Function
 
-    ' Types drive into the drive box and clicks チェック開始, closing any message box; returns their captions.
-    Private Function Check(drive As String) As List(Of String)
-        Find(Of ComboBox)(main, "cboDrives").Text = drive
+    ' Types the disc folder, ending in "/", into the drive box and clicks チェック開始, closing any
+    ' message box; returns their captions.
+    Private Function Check() As List(Of String)
+        Find(Of ComboBox)(main, "cboDrives").Text = disc & "/"
         Return Answering(Sub() Find(Of Button)(main, "cmdCheck").PerformClick(), Sub(f) f.Close())
     End Function
 
@@ -81,7 +82,7 @@ Public Class frmMainTests
     <Fact>
     Public Sub CheckTicksTheRegionsTheMaskAllows()
         WriteIfo("DVDVIDEO-VMG", &HF5)
-        Assert.Empty(Check(disc & "/"))
+        Assert.Empty(Check())
         Assert.Equal({False, True, False, True, False, False, False, False}, Ticked())
         Assert.True(Find(Of GroupBox)(main, "grpRegion").Enabled)
         Assert.True(Find(Of GroupBox)(main, "grpInformation").Enabled)
@@ -90,7 +91,7 @@ Public Class frmMainTests
 
     <Fact>
     Public Sub CheckWithoutVideoTsSaysSoAndFillsTheLabel()
-        Assert.Equal({frmMain.strAppName}, Check(disc & "/"))
+        Assert.Equal({frmMain.strAppName}, Check())
         Assert.DoesNotContain(True, Ticked())
         Assert.Equal("(ボリュームラベルなし)", Find(Of TextBox)(main, "txtVolLabel").Text)
     End Sub
@@ -98,7 +99,7 @@ Public Class frmMainTests
     <Fact>
     Public Sub CheckRejectsAnotherHeader()
         WriteIfo("DVDVIDEO-VTS", &HF5)
-        Assert.Equal({frmMain.strAppName}, Check(disc & "/"))
+        Assert.Equal({frmMain.strAppName}, Check())
         Assert.DoesNotContain(True, Ticked())
         Assert.False(Find(Of GroupBox)(main, "grpRegion").Enabled)
     End Sub
