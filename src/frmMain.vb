@@ -129,6 +129,7 @@ Public Class frmMain
             FileGet(1, RegByte)
         Catch ex As Exception
             MessageBox.Show(ex.Message, strAppName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            FileClose(1)
             grpInformation.Enabled = False
             Exit Sub
         End Try

@@ -97,6 +97,16 @@ Public Class frmMainTests
     End Sub
 
     <Fact>
+    Public Sub CheckOfAShortFileLeavesTheNextCheckWorking()
+        Directory.CreateDirectory(Path.Combine(disc, "VIDEO_TS"))
+        File.WriteAllBytes(Path.Combine(disc, "VIDEO_TS", "VIDEO_TS.IFO"), Text.Encoding.ASCII.GetBytes("DVDVIDEO-VMG"))
+        Assert.Equal({frmMain.strAppName}, Check())
+        WriteIfo("DVDVIDEO-VMG", &HFE)
+        Assert.Empty(Check())
+        Assert.Equal({True, False, False, False, False, False, False, False}, Ticked())
+    End Sub
+
+    <Fact>
     Public Sub CheckRejectsAnotherHeader()
         WriteIfo("DVDVIDEO-VTS", &HF5)
         Assert.Equal({frmMain.strAppName}, Check())
