@@ -1,9 +1,6 @@
 Option Explicit On
 Option Strict On
 
-Imports Microsoft.Win32.SafeHandles
-Imports System.ComponentModel
-
 Module modRegionCheck
 
     Public Class RegionCheck
