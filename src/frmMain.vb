@@ -46,8 +46,7 @@ Public Class frmMain
     End Sub
 
     Public Function GetDriveTypeEx(ByVal drive As String) As DriveType
-        Dim intRet As Int32 = GetDriveType(drive)
-        Return intRet
+        Return GetDriveType(drive)
     End Function
 
     Protected Overrides Sub WndProc(ByRef m As Message)
@@ -173,14 +172,10 @@ Public Class frmMain
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         grpInformation.Enabled = False
         Dim DrvLetters As String() = Environment.GetLogicalDrives()
-        Dim CdDrive As String()
         Dim i As Integer
-        Dim drvtype As DriveType
-        ReDim CdDrive(UBound(DrvLetters))
 
         For i = 0 To UBound(DrvLetters)
-            drvtype = GetDriveTypeEx(DrvLetters(i))
-            Select Case drvtype
+            Select Case GetDriveTypeEx(DrvLetters(i))
                 Case DriveType.CDROM
                     ' The first CD-ROM drive found is preselected.
                     If cboDrives.Text = "" Then cboDrives.Text = DrvLetters(i)
