@@ -141,7 +141,7 @@ Public Class frmMain
         End Try
 
         'ボリュームラベルがDVDVIDEO-VMという文字列であるかを確認
-        myDVDVideo_VMG = Strings.Left(System.Text.Encoding.GetEncoding("Shift_JIS").GetString(RegByte), 12)
+        myDVDVideo_VMG = Strings.Left(Encoding.GetEncoding("Shift_JIS").GetString(RegByte), 12)
         If myVolLabel = "" Then
             txtVolLabel.Text = "(ボリュームラベルなし)"
         Else
